@@ -1,0 +1,3 @@
+Public Class FormFeasts
+
+End Class
