@@ -194,7 +194,7 @@ Public Class Form1
             Me.Text = AppText
             ' The window stays open on the first of the month, or when max is "x" (first run or
             ' just registered).
-            If Day(NowDate) <> 1 And max <> "x" Then Me.WindowState = FormWindowState.Minimized
+            If DateAndTime.Day(NowDate) <> 1 And max <> "x" Then Me.WindowState = FormWindowState.Minimized
             ' 1500000 ms is 25 minutes.
             TimerWeekTime.Interval = 1500000
             TimerWeekTime.Enabled = True
