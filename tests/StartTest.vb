@@ -4,6 +4,20 @@ Public Class StartTest
     Const Upgrade As String = "Brindlewood ScreenDate upgrade available"
     Const Registration As String = "Brindlewood ScreenDate Registration"
 
+    ''' <summary>
+    ''' Starts the program up to Starts times; returns its window once it shows the registration
+    ''' screen (one start in four, where it may), or Nothing.
+    ''' </summary>
+    Shared Function RegistrationScreen(ByVal Starts As Integer) As Form1
+        For Start As Integer = 1 To Starts
+            Dim Main As New Form1
+            Main.Show()
+            If Main.Text = Registration Then Return Main
+            Main.Close()
+        Next
+        Return Nothing
+    End Function
+
     <Fact>
     Public Sub FirstRunOpensWelcomeAndInstallsTheProgram()
         Dim Obsolete As String() = {Programs("Startup\Date on Taskbar.appref-ms"), Programs("Startup\Date on Taskbar dll.exe"),
@@ -42,16 +56,11 @@ Public Class StartTest
     <Fact>
     Public Sub RegistrationScreenRefusesAWrongKey()
         File.WriteAllText(AppData("Date on Taskbar.inf"), "")
-        Dim Main As Form1 = Nothing
+        Dim Main As Form1
         Using New Site("calen.htm")
-            For Start As Integer = 1 To 60
-                Main = New Form1
-                Main.Show()
-                If Main.Text = Registration Then Exit For
-                Main.Close()
-            Next
+            Main = RegistrationScreen(60)
         End Using
-        Assert.Equal(Registration, Main.Text)
+        Assert.NotNull(Main)
         Assert.True(Opened("Purchase.htm"))
         Assert.True(Main.LabelReceiptNumber.Visible And Main.TextBoxReceiptNumber.Visible And Main.ButtonRecNum.Visible)
         Assert.False(Main.GroupBoxCountdownTimer.Visible Or Main.GroupBoxVolume.Visible Or Main.MonthCalendar1.Visible Or Main.Button3.Visible)
@@ -66,20 +75,10 @@ Public Class StartTest
     <Fact>
     Public Sub NoRegistrationScreenOfflineOrOnceRegistered()
         File.WriteAllText(AppData("Date on Taskbar.inf"), "")
-        For Start As Integer = 1 To 12
-            Dim Offline As New Form1
-            Offline.Show()
-            Assert.NotEqual(Registration, Offline.Text)
-            Offline.Close()
-        Next
+        Assert.Null(RegistrationScreen(12))
         File.WriteAllText(AppData("Registration.inf"), "")
         Using New Site("calen.htm")
-            For Start As Integer = 1 To 12
-                Dim Registered As New Form1
-                Registered.Show()
-                Assert.NotEqual(Registration, Registered.Text)
-                Registered.Close()
-            Next
+            Assert.Null(RegistrationScreen(12))
         End Using
     End Sub
 
