@@ -32,9 +32,6 @@ Friend Module WinMM
         ' Only the speakers destination (component type 4) is on this mixer.
         If pmxl.dwComponentType <> 4 Then Return MIXERR_INVALLINE
         pmxl.dwLineID = SpeakersLineID
-        pmxl.cChannels = 2
-        pmxl.cControls = 2
-        pmxl.szName = "Speakers"
         Return 0
     End Function
 
@@ -47,11 +44,9 @@ Friend Module WinMM
         Select Case pmxlc.dwControlType
             Case &H50030001
                 Control.dwControlID = VolumeControlID
-                Control.szName = "Master Volume"
                 Control.lMaximum = VolumeMaximum
             Case &H20010002
                 Control.dwControlID = MuteControlID
-                Control.szName = "Master Mute"
                 Control.lMaximum = 1
             Case Else
                 Return MIXERR_INVALCONTROL
