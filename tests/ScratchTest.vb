@@ -77,7 +77,11 @@ Public MustInherit Class ScratchTest
         Next
         File.Delete(ProgramCopy)
         Environment.CurrentDirectory = OldFolder
-        Directory.Delete(Folder, True)
+        Try
+            Directory.Delete(Folder, True)
+        Catch ex As IOException
+            ' A page that xdg-open is still handing on landed meanwhile: the folder stays in temp.
+        End Try
     End Sub
 
 End Class
