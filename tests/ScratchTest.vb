@@ -7,7 +7,7 @@
 Public MustInherit Class ScratchTest
     Implements IDisposable
 
-    Protected ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "dot-" & Guid.NewGuid().ToString("N"))
+    ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "dot-" & Guid.NewGuid().ToString("N"))
     ReadOnly OldFolder As String = Environment.CurrentDirectory
 
     Protected Sub New()

@@ -1,7 +1,6 @@
 Public Class StartTest
     Inherits ScratchTest
 
-    Const Upgrade As String = "Brindlewood ScreenDate upgrade available"
     Const Registration As String = "Brindlewood ScreenDate Registration"
 
     ''' <summary>
@@ -45,7 +44,7 @@ Public Class StartTest
         Using New Site("WeekTime31.htm")
             Main.Show()
         End Using
-        Assert.Equal(Upgrade, Main.Text)
+        Assert.Equal("Brindlewood ScreenDate upgrade available", Main.Text)
         Assert.True(Main.Label1.Visible And Main.LinkLabel1.Visible)
         Assert.False(Main.GroupBoxCountdownTimer.Visible Or Main.GroupBoxVolume.Visible Or Main.MonthCalendar1.Visible Or Main.Button3.Visible)
         ' The rest of the start is skipped.
