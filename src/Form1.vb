@@ -367,13 +367,13 @@ Public Class Form1
         Dim j As Integer
         For j = 0 To 5
             If a(j) = e1 Then b(j) = "Mother's Day (UK) is on " & FormatDateTime(e1, DateFormat.LongDate)
-            ' With Sunday as the first day, WeekdayName(6) is Friday, (2) is Monday and (3) is
-            ' Tuesday, in the user's language.
-            If a(j) = e2 Then b(j) = "Good " & WeekdayName(6) & " is on " & FormatDateTime(e2, DateFormat.LongDate)
-            If a(j) = d1 Then b(j) = "Easter " & WeekdayName(2) & " is on " & FormatDateTime(d1, DateFormat.LongDate)
+            ' Counted from Sunday, whatever the culture's first day, WeekdayName(6) is Friday, (2) is
+            ' Monday and (3) is Tuesday, in the user's language.
+            If a(j) = e2 Then b(j) = "Good " & WeekdayName(6, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(e2, DateFormat.LongDate)
+            If a(j) = d1 Then b(j) = "Easter " & WeekdayName(2, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(d1, DateFormat.LongDate)
             If a(j) = a1 Then b(j) = "Ascension Day is on " & FormatDateTime(a1, DateFormat.LongDate)
-            If a(j) = a2 Then b(j) = "Whit " & WeekdayName(2) & " is on " & FormatDateTime(a2, DateFormat.LongDate)
-            If a(j) = s1 Then b(j) = "Shrove " & WeekdayName(3) & " is on " & FormatDateTime(s1, DateFormat.LongDate)
+            If a(j) = a2 Then b(j) = "Whit " & WeekdayName(2, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(a2, DateFormat.LongDate)
+            If a(j) = s1 Then b(j) = "Shrove " & WeekdayName(3, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(s1, DateFormat.LongDate)
         Next
 
         FormFeasts.Label1.Text = b(0)
