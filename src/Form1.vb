@@ -556,7 +556,7 @@ Public Class Form1
         ' The message stays open for 128 ms per character of title plus text. For example, "Error"
         ' plus a 40-character text gives 45 * 128 = 5760 ms. Both strings empty would give 0,
         ' which Timer rejects.
-        TimerError.Interval = (Len(Title) + Len(ErrorText)) * 2 * 2 * 2 * 2 * 2 * 2 * 2
+        TimerError.Interval = (Len(Title) + Len(ErrorText)) * 128
         TimerError.Enabled = True
     End Sub
 
