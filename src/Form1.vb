@@ -229,7 +229,7 @@ Public Class Form1
         Dim ShutDownTime As Double
         Try
             ShutDownTime = CType(TextBox1.Text, Double)
-        Catch eeee As Exception
+        Catch ex As Exception
             TextBoxNum = 1
             ErrorMessage("Error", "Invalid input '" & TextBox1.Text & "'. Need to enter a number from 0.00001 to 35791")
             Exit Sub
@@ -306,7 +306,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal ee As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
         ' Focus succeeds only when FormFeasts is already showing, so a second click closes the
         ' list instead of rebuilding it.
@@ -515,7 +515,7 @@ Public Class Form1
             ' Text that is not a number, or that is outside the Short range, throws here. The
             ' check below then enforces 0 to 100.
             myVolume = CType(TextBox2Volume.Text, Short)
-        Catch eeee As Exception
+        Catch ex As Exception
             TextBoxNum = 2
             ErrorMessage("Error", "Invalid input '" & TextBox2Volume.Text & "'. Need to enter an integer from 0 to 100")
             Exit Sub
