@@ -50,9 +50,9 @@ Partial Class Form1
         Me.ButtonMuteOff = New System.Windows.Forms.Button
         Me.GroupBoxCountdownTimer = New System.Windows.Forms.GroupBox
         Me.GroupBoxVolume = New System.Windows.Forms.GroupBox
-        Me.Label10ZipToPublish = New System.Windows.Forms.Label
+        Me.Label10RunAtLogin = New System.Windows.Forms.Label
         Me.LinkLabel3 = New System.Windows.Forms.LinkLabel
-        Me.LinkLabel4ZipToPublish = New System.Windows.Forms.LinkLabel
+        Me.LinkLabel4RunAtLogin = New System.Windows.Forms.LinkLabel
         Me.LinkLabel2 = New System.Windows.Forms.LinkLabel
         Me.Label3 = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
@@ -322,15 +322,15 @@ Partial Class Form1
         Me.GroupBoxVolume.TabIndex = 1
         Me.GroupBoxVolume.TabStop = False
         '
-        'Label10ZipToPublish
+        'Label10RunAtLogin
         '
-        Me.Label10ZipToPublish.AutoSize = True
-        Me.Label10ZipToPublish.Location = New System.Drawing.Point(45, 386)
-        Me.Label10ZipToPublish.Name = "Label10ZipToPublish"
-        Me.Label10ZipToPublish.Size = New System.Drawing.Size(261, 13)
-        Me.Label10ZipToPublish.TabIndex = 15
-        Me.Label10ZipToPublish.Text = "To have this program run automatically at Login:- click"
-        Me.Label10ZipToPublish.Visible = False
+        Me.Label10RunAtLogin.AutoSize = True
+        Me.Label10RunAtLogin.Location = New System.Drawing.Point(45, 386)
+        Me.Label10RunAtLogin.Name = "Label10RunAtLogin"
+        Me.Label10RunAtLogin.Size = New System.Drawing.Size(261, 13)
+        Me.Label10RunAtLogin.TabIndex = 15
+        Me.Label10RunAtLogin.Text = "To have this program run automatically at Login:- click"
+        Me.Label10RunAtLogin.Visible = False
         '
         'LinkLabel3
         '
@@ -342,16 +342,16 @@ Partial Class Form1
         Me.LinkLabel3.TabStop = True
         Me.LinkLabel3.Text = "here"
         '
-        'LinkLabel4ZipToPublish
+        'LinkLabel4RunAtLogin
         '
-        Me.LinkLabel4ZipToPublish.AutoSize = True
-        Me.LinkLabel4ZipToPublish.Location = New System.Drawing.Point(303, 386)
-        Me.LinkLabel4ZipToPublish.Name = "LinkLabel4ZipToPublish"
-        Me.LinkLabel4ZipToPublish.Size = New System.Drawing.Size(28, 13)
-        Me.LinkLabel4ZipToPublish.TabIndex = 16
-        Me.LinkLabel4ZipToPublish.TabStop = True
-        Me.LinkLabel4ZipToPublish.Text = "here"
-        Me.LinkLabel4ZipToPublish.Visible = False
+        Me.LinkLabel4RunAtLogin.AutoSize = True
+        Me.LinkLabel4RunAtLogin.Location = New System.Drawing.Point(303, 386)
+        Me.LinkLabel4RunAtLogin.Name = "LinkLabel4RunAtLogin"
+        Me.LinkLabel4RunAtLogin.Size = New System.Drawing.Size(28, 13)
+        Me.LinkLabel4RunAtLogin.TabIndex = 16
+        Me.LinkLabel4RunAtLogin.TabStop = True
+        Me.LinkLabel4RunAtLogin.Text = "here"
+        Me.LinkLabel4RunAtLogin.Visible = False
         '
         'LinkLabel2
         '
@@ -441,11 +441,11 @@ Partial Class Form1
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.LinkLabel2)
         Me.Controls.Add(Me.GroupBoxVolume)
-        Me.Controls.Add(Me.LinkLabel4ZipToPublish)
+        Me.Controls.Add(Me.LinkLabel4RunAtLogin)
         Me.Controls.Add(Me.GroupBoxCountdownTimer)
         Me.Controls.Add(Me.LinkLabel3)
         Me.Controls.Add(Me.Label9)
-        Me.Controls.Add(Me.Label10ZipToPublish)
+        Me.Controls.Add(Me.Label10RunAtLogin)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.MonthCalendar1)
@@ -488,9 +488,9 @@ Partial Class Form1
     Friend WithEvents ButtonMuteOff As System.Windows.Forms.Button
     Friend WithEvents GroupBoxCountdownTimer As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBoxVolume As System.Windows.Forms.GroupBox
-    Friend WithEvents Label10ZipToPublish As System.Windows.Forms.Label
+    Friend WithEvents Label10RunAtLogin As System.Windows.Forms.Label
     Friend WithEvents LinkLabel3 As System.Windows.Forms.LinkLabel
-    Friend WithEvents LinkLabel4ZipToPublish As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel4RunAtLogin As System.Windows.Forms.LinkLabel
     Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label

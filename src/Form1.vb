@@ -52,8 +52,8 @@ Public Class Form1
         LinkLabel2.Left = Label3.Left + Label3.Width
         Label1.Left = Int((Width - (Label1.Width + LinkLabel1.Width)) / 2) - 4
         LinkLabel1.Left = Label1.Left + Label1.Width
-        Label10ZipToPublish.Left = Int((Width - (Label10ZipToPublish.Width + LinkLabel4ZipToPublish.Width)) / 2) - 4
-        LinkLabel4ZipToPublish.Left = Label10ZipToPublish.Left + Label10ZipToPublish.Width
+        Label10RunAtLogin.Left = Int((Width - (Label10RunAtLogin.Width + LinkLabel4RunAtLogin.Width)) / 2) - 4
+        LinkLabel4RunAtLogin.Left = Label10RunAtLogin.Left + Label10RunAtLogin.Width
         LinkLabelHomePage.Left = Int((Width - LinkLabelHomePage.Width) / 2) - 4
         ' The 4 px gap between the text box and the button is included so the group stays centred.
         LabelReceiptNumber.Left = Int((Width - (LabelReceiptNumber.Width + TextBoxReceiptNumber.Width + ButtonRecNum.Width + 4)) / 2) - 4
@@ -214,8 +214,8 @@ Public Class Form1
         ErrorMessage("", "Program has been stopped from automatically running at Login.")
         Label3.Visible = False
         LinkLabel2.Visible = False
-        Label10ZipToPublish.Visible = True
-        LinkLabel4ZipToPublish.Visible = True
+        Label10RunAtLogin.Visible = True
+        LinkLabel4RunAtLogin.Visible = True
     End Sub
 
     Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
@@ -497,14 +497,14 @@ Public Class Form1
 
     End Sub
 
-    Private Sub LinkLabel4ZipToPublish_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4ZipToPublish.LinkClicked
+    Private Sub LinkLabel4RunAtLogin_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4RunAtLogin.LinkClicked
         File.Copy(fileScreenDate, fileStartup, True)
         TextBoxNum = 0
         ErrorMessage("", "Program will now automatically run at Login.")
         Label3.Visible = True
         LinkLabel2.Visible = True
-        Label10ZipToPublish.Visible = False
-        LinkLabel4ZipToPublish.Visible = False
+        Label10RunAtLogin.Visible = False
+        LinkLabel4RunAtLogin.Visible = False
     End Sub
 
     Private Sub ButtonVolume_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonVolume.Click

@@ -33,12 +33,12 @@ Public Class LinksTest
         Assert.False(File.Exists(StartupCopy))
         Message("Program has been stopped from automatically running at Login.")
         Assert.False(Main.Label3.Visible Or Main.LinkLabel2.Visible)
-        Assert.True(Main.Label10ZipToPublish.Visible And Main.LinkLabel4ZipToPublish.Visible)
-        Click(Main.LinkLabel4ZipToPublish)
+        Assert.True(Main.Label10RunAtLogin.Visible And Main.LinkLabel4RunAtLogin.Visible)
+        Click(Main.LinkLabel4RunAtLogin)
         Assert.Equal("program", File.ReadAllText(StartupCopy))
         Message("Program will now automatically run at Login.")
         Assert.True(Main.Label3.Visible And Main.LinkLabel2.Visible)
-        Assert.False(Main.Label10ZipToPublish.Visible Or Main.LinkLabel4ZipToPublish.Visible)
+        Assert.False(Main.Label10RunAtLogin.Visible Or Main.LinkLabel4RunAtLogin.Visible)
     End Sub
 
 End Class
