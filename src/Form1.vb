@@ -126,7 +126,7 @@ Public Class Form1
 
             End If
             Dim di As System.IO.DirectoryInfo = New DirectoryInfo("C:\Documents and Settings\" & Environment.UserName & "\Application Data")
-            Dim dia As DirectoryInfo = di.CreateSubdirectory("Date on Taskbar")
+            di.CreateSubdirectory("Date on Taskbar")
             Dim sw3 As New System.IO.StreamWriter("C:\Documents and Settings\" & Environment.UserName & "\Application Data\Date on Taskbar\Date on Taskbar.inf")
             sw3.Write(My.Application.Info.DirectoryPath)
             sw3.Close()
@@ -138,7 +138,7 @@ Public Class Form1
             If fInfo1.LastWriteTime > fInfo2.LastWriteTime Then File.Copy(fileScreenDate, fileStartup, True)
 
             Dim di2 As System.IO.DirectoryInfo = New DirectoryInfo("C:\Documents and Settings\" & Environment.UserName & "\Start Menu\Programs")
-            Dim dia2 As DirectoryInfo = di2.CreateSubdirectory("Brindlewood ScreenDate")
+            di2.CreateSubdirectory("Brindlewood ScreenDate")
             Dim file1 As String = My.Application.Info.DirectoryPath + "\Date on Taskbar 1.0.exe"
             Dim file2 As String = "C:\Documents and Settings\" & Environment.UserName & "\Start Menu\Programs\Brindlewood ScreenDate\Date on Taskbar 1.0.exe"
             Dim fInfo3 As FileInfo = My.Computer.FileSystem.GetFileInfo(file1)
