@@ -315,73 +315,73 @@ Public Class Form1
             Exit Sub
         End If
 
-        Dim e1 As DateTime
-        Dim e2 As DateTime
-        Dim d1 As DateTime
-        Dim a1 As DateTime
-        Dim a2 As DateTime
-        Dim s1 As DateTime
+        Dim MothersDay As DateTime
+        Dim GoodFriday As DateTime
+        Dim EasterMonday As DateTime
+        Dim AscensionDay As DateTime
+        Dim WhitMonday As DateTime
+        Dim ShroveTuesday As DateTime
         Dim thisYear As Integer = Year(NowDate)
-        e1 = (EasterDate(thisYear)).AddDays(-21)  'Mothering Sunday
-        e2 = (EasterDate(thisYear)).AddDays(-2)   'Good Friday
-        d1 = (EasterDate(thisYear)).AddDays(1)    'Easter Monday
-        a1 = (EasterDate(thisYear)).AddDays(39)   'Ascension Day
-        a2 = (EasterDate(thisYear)).AddDays(50)   'Whit Monday
-        s1 = (EasterDate(thisYear)).AddDays(-47)  'Shrove Tuesday
+        MothersDay = (EasterDate(thisYear)).AddDays(-21)  'Mothering Sunday
+        GoodFriday = (EasterDate(thisYear)).AddDays(-2)   'Good Friday
+        EasterMonday = (EasterDate(thisYear)).AddDays(1)    'Easter Monday
+        AscensionDay = (EasterDate(thisYear)).AddDays(39)   'Ascension Day
+        WhitMonday = (EasterDate(thisYear)).AddDays(50)   'Whit Monday
+        ShroveTuesday = (EasterDate(thisYear)).AddDays(-47)  'Shrove Tuesday
 
         ' A feast already past is moved to next year's date, so the list always shows the next
         ' occurrence. NowDate is midnight, so a feast falling today is kept.
-        If e1 < NowDate Then
-            e1 = (EasterDate(thisYear + 1)).AddDays(-21)  'Mothering Sunday
+        If MothersDay < NowDate Then
+            MothersDay = (EasterDate(thisYear + 1)).AddDays(-21)  'Mothering Sunday
         End If
-        If e2 < NowDate Then
-            e2 = (EasterDate(thisYear + 1)).AddDays(-2)   'Good Friday
+        If GoodFriday < NowDate Then
+            GoodFriday = (EasterDate(thisYear + 1)).AddDays(-2)   'Good Friday
         End If
-        If d1 < NowDate Then
-            d1 = (EasterDate(thisYear + 1)).AddDays(1)    'Easter Monday
+        If EasterMonday < NowDate Then
+            EasterMonday = (EasterDate(thisYear + 1)).AddDays(1)    'Easter Monday
         End If
-        If a1 < NowDate Then
-            a1 = (EasterDate(thisYear + 1)).AddDays(39)   'Ascension Day
+        If AscensionDay < NowDate Then
+            AscensionDay = (EasterDate(thisYear + 1)).AddDays(39)   'Ascension Day
         End If
-        If a1 < NowDate Then
-            a1 = (EasterDate(thisYear + 1)).AddDays(39)   'Ascension Day
+        If AscensionDay < NowDate Then
+            AscensionDay = (EasterDate(thisYear + 1)).AddDays(39)   'Ascension Day
         End If
-        If a2 < NowDate Then
-            a2 = (EasterDate(thisYear + 1)).AddDays(50)   'Whit Monday
+        If WhitMonday < NowDate Then
+            WhitMonday = (EasterDate(thisYear + 1)).AddDays(50)   'Whit Monday
         End If
-        If s1 < NowDate Then
-            s1 = (EasterDate(thisYear + 1)).AddDays(-47)  'Shrove Tuesday
+        If ShroveTuesday < NowDate Then
+            ShroveTuesday = (EasterDate(thisYear + 1)).AddDays(-47)  'Shrove Tuesday
         End If
 
-        Dim a(5) As DateTime
-        Dim b(5) As String
-        a(0) = e1
-        a(1) = e2
-        a(2) = d1
-        a(3) = a1
-        a(4) = a2
-        a(5) = s1
+        Dim Dates(5) As DateTime
+        Dim Lines(5) As String
+        Dates(0) = MothersDay
+        Dates(1) = GoodFriday
+        Dates(2) = EasterMonday
+        Dates(3) = AscensionDay
+        Dates(4) = WhitMonday
+        Dates(5) = ShroveTuesday
         ' The six offsets from Easter are distinct, so after sorting each slot matches exactly one
         ' feast.
-        Array.Sort(a)   'Sort them into date order
+        Array.Sort(Dates)   'Sort them into date order
         Dim j As Integer
         For j = 0 To 5
-            If a(j) = e1 Then b(j) = "Mother's Day (UK) is on " & FormatDateTime(e1, DateFormat.LongDate)
+            If Dates(j) = MothersDay Then Lines(j) = "Mother's Day (UK) is on " & FormatDateTime(MothersDay, DateFormat.LongDate)
             ' Counted from Sunday, whatever the culture's first day, WeekdayName(6) is Friday, (2) is
             ' Monday and (3) is Tuesday, in the user's language.
-            If a(j) = e2 Then b(j) = "Good " & WeekdayName(6, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(e2, DateFormat.LongDate)
-            If a(j) = d1 Then b(j) = "Easter " & WeekdayName(2, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(d1, DateFormat.LongDate)
-            If a(j) = a1 Then b(j) = "Ascension Day is on " & FormatDateTime(a1, DateFormat.LongDate)
-            If a(j) = a2 Then b(j) = "Whit " & WeekdayName(2, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(a2, DateFormat.LongDate)
-            If a(j) = s1 Then b(j) = "Shrove " & WeekdayName(3, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(s1, DateFormat.LongDate)
+            If Dates(j) = GoodFriday Then Lines(j) = "Good " & WeekdayName(6, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(GoodFriday, DateFormat.LongDate)
+            If Dates(j) = EasterMonday Then Lines(j) = "Easter " & WeekdayName(2, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(EasterMonday, DateFormat.LongDate)
+            If Dates(j) = AscensionDay Then Lines(j) = "Ascension Day is on " & FormatDateTime(AscensionDay, DateFormat.LongDate)
+            If Dates(j) = WhitMonday Then Lines(j) = "Whit " & WeekdayName(2, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(WhitMonday, DateFormat.LongDate)
+            If Dates(j) = ShroveTuesday Then Lines(j) = "Shrove " & WeekdayName(3, False, FirstDayOfWeek.Sunday) & " is on " & FormatDateTime(ShroveTuesday, DateFormat.LongDate)
         Next
 
-        FormFeasts.Label1.Text = b(0)
-        FormFeasts.Label2.Text = b(1)
-        FormFeasts.Label3.Text = b(2)
-        FormFeasts.Label4.Text = b(3)
-        FormFeasts.Label5.Text = b(4)
-        FormFeasts.Label6.Text = b(5)
+        FormFeasts.Label1.Text = Lines(0)
+        FormFeasts.Label2.Text = Lines(1)
+        FormFeasts.Label3.Text = Lines(2)
+        FormFeasts.Label4.Text = Lines(3)
+        FormFeasts.Label5.Text = Lines(4)
+        FormFeasts.Label6.Text = Lines(5)
         FormFeasts.Label1.Left = Int((FormFeasts.Width - FormFeasts.Label1.Width) / 2) - 4
         FormFeasts.Label2.Left = Int((FormFeasts.Width - FormFeasts.Label2.Width) / 2) - 4
         FormFeasts.Label3.Left = Int((FormFeasts.Width - FormFeasts.Label3.Width) / 2) - 4
