@@ -343,9 +343,6 @@ Public Class Form1
         If AscensionDay < NowDate Then
             AscensionDay = (EasterDate(thisYear + 1)).AddDays(39)   'Ascension Day
         End If
-        If AscensionDay < NowDate Then
-            AscensionDay = (EasterDate(thisYear + 1)).AddDays(39)   'Ascension Day
-        End If
         If WhitMonday < NowDate Then
             WhitMonday = (EasterDate(thisYear + 1)).AddDays(50)   'Whit Monday
         End If
