@@ -6,13 +6,13 @@ Imports System.Runtime.InteropServices
 ''' </summary>
 Public Class Sound
 
-    Const MMSYSERR_NOERROR As Integer = 0
+    Friend Const MMSYSERR_NOERROR As Integer = 0
     Const MIXER_GETLINEINFOF_COMPONENTTYPE As Integer = &H3
     Const MIXER_GETLINECONTROLSF_ONEBYTYPE As Integer = &H2
     Const MIXER_SETCONTROLDETAILSF_VALUE As Integer = &H0
-    Const MIXERLINE_COMPONENTTYPE_DST_SPEAKERS As Integer = 4
-    Const MIXERCONTROL_CONTROLTYPE_VOLUME As Integer = &H50030001
-    Const MIXERCONTROL_CONTROLTYPE_MUTE As Integer = &H20010002
+    Friend Const MIXERLINE_COMPONENTTYPE_DST_SPEAKERS As Integer = 4
+    Friend Const MIXERCONTROL_CONTROLTYPE_VOLUME As Integer = &H50030001
+    Friend Const MIXERCONTROL_CONTROLTYPE_MUTE As Integer = &H20010002
 
     ''' <summary>
     ''' Level is a percentage from 0 to 100, scaled to the volume control's range.

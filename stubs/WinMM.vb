@@ -21,18 +21,18 @@ Friend Module WinMM
     Function mixerOpen(ByRef phmx As IntPtr, ByVal uMxId As Integer, ByVal dwCallback As IntPtr, ByVal dwInstance As IntPtr, ByVal fdwOpen As Integer) As Integer
         If uMxId <> 0 Then Return MMSYSERR_BADDEVICEID
         phmx = New IntPtr(1)
-        Return 0
+        Return Sound.MMSYSERR_NOERROR
     End Function
 
     Function mixerClose(ByVal hmx As IntPtr) As Integer
-        Return 0
+        Return Sound.MMSYSERR_NOERROR
     End Function
 
     Function mixerGetLineInfo(ByVal hmxobj As IntPtr, ByRef pmxl As MIXERLINE, ByVal fdwInfo As Integer) As Integer
-        ' Only the speakers destination (component type 4) is on this mixer.
-        If pmxl.dwComponentType <> 4 Then Return MIXERR_INVALLINE
+        ' Only the speakers destination is on this mixer.
+        If pmxl.dwComponentType <> Sound.MIXERLINE_COMPONENTTYPE_DST_SPEAKERS Then Return MIXERR_INVALLINE
         pmxl.dwLineID = SpeakersLineID
-        Return 0
+        Return Sound.MMSYSERR_NOERROR
     End Function
 
     Function mixerGetLineControls(ByVal hmxobj As IntPtr, ByRef pmxlc As MIXERLINECONTROLS, ByVal fdwControls As Integer) As Integer
@@ -42,17 +42,17 @@ Friend Module WinMM
         Control.dwControlType = pmxlc.dwControlType
         Control.Reserved = New Integer(9) {}
         Select Case pmxlc.dwControlType
-            Case &H50030001
+            Case Sound.MIXERCONTROL_CONTROLTYPE_VOLUME
                 Control.dwControlID = VolumeControlID
                 Control.lMaximum = VolumeMaximum
-            Case &H20010002
+            Case Sound.MIXERCONTROL_CONTROLTYPE_MUTE
                 Control.dwControlID = MuteControlID
                 Control.lMaximum = 1
             Case Else
                 Return MIXERR_INVALCONTROL
         End Select
         Marshal.StructureToPtr(Control, pmxlc.pamxctrl, False)
-        Return 0
+        Return Sound.MMSYSERR_NOERROR
     End Function
 
     Function mixerSetControlDetails(ByVal hmxobj As IntPtr, ByRef pmxcd As MIXERCONTROLDETAILS, ByVal fdwDetails As Integer) As Integer
@@ -67,7 +67,7 @@ Friend Module WinMM
             Case Else
                 Return MIXERR_INVALCONTROL
         End Select
-        Return 0
+        Return Sound.MMSYSERR_NOERROR
     End Function
 
 End Module
